@@ -144,19 +144,20 @@ Public Class frmCharacterGenerator
 		enableClass("Thief")
 		enableClass("Warrior")
 
-		' Switch the patron where the race requires another alignment
+		' Switch the patron where the race being chosen requires another alignment; the race
+		' being left falls back to Human when its alignment is given up, and switches nothing.
 		Select Case newRace
 			Case "Human"
 			Case "Elf"
 			Case "Dwarf"
 			Case "Ogier"
-				If characterAlignment = "Evil" Then
+				If characterAlignment = "Evil" AndAlso optOgier.Checked Then
 					optPatron1.Checked = True
 				End If
 			Case "Minotaur"
 			Case "Half Giant"
 			Case "Shade"
-				If characterAlignment = "Good" Then
+				If characterAlignment = "Good" AndAlso optShade.Checked Then
 					optPatron2.Checked = True
 				End If
 			Case "Aracoix"
@@ -844,7 +845,8 @@ Public Class frmCharacterGenerator
 
 
 		' The button stays hidden during the server session so a second click cannot open
-		' another connection. It reappears on success or on a telnet error.
+		' another connection. It reappears on success, on a name already in use or on a
+		' telnet error.
 		cmdCreateCharacter.Visible = False
 		generateCharacter()
 	End Sub
@@ -952,6 +954,8 @@ Public Class frmCharacterGenerator
 			MsgBox("That character name is already in use.", MsgBoxStyle.OkOnly, "Character Already Exists")
 
 			telnet.disconnect()
+			cmdCreateCharacter.Visible = True
+			buffer = ""
 		ElseIf buffer.IndexOf("By what name do you wish to be known?") > -1 Then
 			' The name is sent lower-cased.
 			telnet.sendData(txtName.Text.ToLower & vbCrLf)
@@ -1124,7 +1128,7 @@ Public Class frmCharacterGenerator
 		rolls = 0
 
 		' Now, connect
-		telnet.connect("game.example", 4000)
+		telnet.connect(ConfigurationManager.AppSettings("host"), ConfigurationManager.AppSettings("port"))
 	End Sub
 
 	Private Sub telnet_ConnectEvent() Handles telnet.connectEvent

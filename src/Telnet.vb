@@ -41,8 +41,7 @@ Namespace Global.Telnet
 				Dim bytes As Byte() = latin1.GetBytes(data)
 				client.GetStream().Write(bytes, 0, bytes.Length)
 			Catch ex As Exception
-				Dim connection As TcpClient = client
-				post(connection, Sub() RaiseEvent errorOccurred(ex.Message))
+				post(client, Sub() RaiseEvent errorOccurred(ex.Message))
 			End Try
 		End Sub
 

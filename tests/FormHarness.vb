@@ -1,4 +1,4 @@
-' The forms of one test live on a thread of their own; tests must not run side by side.
+' All forms share one UI thread and one port; tests must not run side by side.
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>

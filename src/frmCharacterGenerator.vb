@@ -1,4 +1,5 @@
 Public Class frmCharacterGenerator
+	Implements IMessageFilter
 
 	''' <summary>
 	''' These starting values match the designer defaults. Human and Warrior are checked, patron
@@ -37,7 +38,22 @@ Public Class frmCharacterGenerator
 		' Assigning the WithEvents field attaches the Handles clauses for telnet events.
 		' InitializeComponent runs first so the controls those handlers use exist.
 		telnet = New Global.Telnet.Telnet
+		Application.AddMessageFilter(Me)
 	End Sub
+
+	''' <summary>
+	''' The stat handlers count a change only while the stat is focused. Under Windows a press on
+	''' a NumericUpDown's arrows focuses it first; Mono's does not, so a left-button press on a
+	''' stat's parts focuses the stat before its value changes.
+	''' </summary>
+	Public Function PreFilterMessage(ByRef m As Message) As Boolean Implements IMessageFilter.PreFilterMessage
+		Const WM_LBUTTONDOWN As Integer = &H201
+		If m.Msg = WM_LBUTTONDOWN Then
+			Dim pressed As Control = Control.FromHandle(m.HWnd)
+			If pressed IsNot Nothing AndAlso TypeOf pressed.Parent Is NumericUpDown Then pressed.Parent.Focus()
+		End If
+		Return False
+	End Function
 
 #Region "Button and menu Handlers/Listeners"
 

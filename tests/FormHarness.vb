@@ -63,14 +63,25 @@ Friend Module FormHarness
 	End Sub
 
 	''' <summary>
-	''' Presses the arrows of a stat as a player does: the stat has the focus first.
+	''' Presses the arrows of a stat as a player's mouse does, with the name box focused: each
+	''' step posts a left-button press and release to the stat's spin button (the upper half for
+	''' up, the lower for down) through Mono's internal XplatUI.PostMessage, and the message loop
+	''' handles them.
 	''' </summary>
 	Friend Sub arrows(ByVal stat As NumericUpDown, ByVal steps As Integer)
-		stat.Focus()
+		CType(stat.FindForm(), frmCharacterGenerator).txtName.Focus()
 		Application.DoEvents()
-		Assert.True(stat.Focused)
+		Dim spinButton As Control = stat.Controls.Cast(Of Control)().Single(Function(c) TypeOf c IsNot TextBox)
+		Dim postMessage As Reflection.MethodInfo = GetType(Control).Assembly.GetType("System.Windows.Forms.XplatUI") _
+			.GetMethods(Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public) _
+			.Single(Function(m) m.Name = "PostMessage" AndAlso m.GetParameters().Length = 4)
+		Dim msgType As Type = postMessage.GetParameters()(1).ParameterType
+		Dim y As Integer = If(steps > 0, spinButton.Height \ 4, spinButton.Height * 3 \ 4)
+		Dim point As New IntPtr(y << 16 Or spinButton.Width \ 2)
 		For i As Integer = 1 To Math.Abs(steps)
-			If steps > 0 Then stat.UpButton() Else stat.DownButton()
+			postMessage.Invoke(Nothing, {spinButton.Handle, [Enum].ToObject(msgType, &H201), New IntPtr(1), point})
+			postMessage.Invoke(Nothing, {spinButton.Handle, [Enum].ToObject(msgType, &H202), IntPtr.Zero, point})
+			Application.DoEvents()
 		Next
 	End Sub
 

@@ -1089,7 +1089,7 @@ Public Class frmCharacterGenerator
 			End If
 
 			buffer = ""
-		ElseIf buffer.IndexOf("Current Abilities:") > 0 Then
+		ElseIf buffer.IndexOf("Current Abilities:") > -1 Then
 			If strMod <> 0 Then
 				telnet.sendData("str " & strMod.ToString & vbCrLf)
 			End If

@@ -101,3 +101,34 @@ Public Class NoServerTests
 	End Sub
 
 End Class
+
+''' <summary>
+''' Create Character against a plain listener on the configured port that sends one prompt.
+''' </summary>
+Public Class PromptTests
+
+	<Fact>
+	Public Sub answersTheAbilityPromptAtTheStartOfTheText()
+		Dim listener As New TcpListener(IPAddress.Loopback, CInt(ConfigurationManager.AppSettings("port")))
+		listener.Start()
+		Try
+			onForm(Sub(form)
+					   enter(form, "Evan", "secret1")
+					   arrows(form.txtStrength, 1)
+					   Using messages As New MessageBoxes
+						   form.cmdCreateCharacter.PerformClick()
+						   Using server As TcpClient = listener.AcceptTcpClient()
+							   Dim prompt As Byte() = Text.Encoding.ASCII.GetBytes("Current Abilities: str 0 int 0")
+							   server.GetStream().Write(prompt, 0, prompt.Length)
+							   waitFor(Function() form.cmdCreateCharacter.Visible)
+							   Assert.StartsWith("str 1" & vbCrLf & "done" & vbCrLf & "Y" & vbCrLf, New IO.StreamReader(server.GetStream()).ReadToEnd())
+						   End Using
+						   Assert.Equal({"Evan Has Been Created!: Your character has successfully been created!"}, messages.shown)
+					   End Using
+				   End Sub)
+		Finally
+			listener.Stop()
+		End Try
+	End Sub
+
+End Class

@@ -396,8 +396,8 @@ Public Class frmCharacterGenerator
 	''' Follows the same pattern as disableClass, with Human as the fallback race. Disabling
 	''' Human moves nothing.
 	''' </summary>
-	Protected Sub disableRace(ByVal raceToEnable As String)
-		Select Case raceToEnable
+	Protected Sub disableRace(ByVal raceToDisable As String)
+		Select Case raceToDisable
 			Case "Human"
 				optHuman.Enabled = False
 			Case "Elf"
@@ -791,7 +791,7 @@ Public Class frmCharacterGenerator
 		' earlier are discarded, and the stat fields go back to the race base values set
 		' above.
 		pointsLeft = 3
-		lblPointsRemaining.Text = "3"
+		lblPointsRemaining.Text = pointsLeft.ToString
 		strMod = 0
 		intMod = 0
 		wisMod = 0
